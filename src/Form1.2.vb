@@ -3,6 +3,90 @@ Imports System.Drawing.Color
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
+    ' Shared state of the skin.xml readers: such is the XPath that SEARCH looks up and Wert its
+    ' result; the four components hold a hex pair, then its number from DecOut.
+    Dim such, Wert, nummer, colorcol, node, textstring As String
+    Dim coloralpha, colorred, colorgreen, colorblue As Object
+    Dim DecOut As Integer
+    Dim xDoc As XmlDocument
+    Dim mxNodeList As XmlNodeList
+    Dim xTmpNode As XmlNode
+    Dim xAttr As XmlAttribute
+
+    ''' <summary>
+    ''' Sets Wert to the inner text of the first element that matches such, or to "" when none does.
+    ''' </summary>
+    Private Sub SEARCH()
+        Wert = ""
+        xTmpNode = xDoc.SelectSingleNode(such)
+        If Not xTmpNode Is Nothing Then
+            Wert = xTmpNode.InnerText
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Leaves the value of a hex pair in DecOut; an empty pair gives 0.
+    ''' </summary>
+    Private Sub Hexi(ByVal pair As String)
+        DecOut = Val("&H" + pair)
+    End Sub
+
+    ''' <summary>
+    ''' Opens a skin.xml: its colors fill the rows and its Text elements the list.
+    ''' </summary>
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
+        Dim path As String = PickFile("XML files (*.xml)|*.xml", "Select skin.xml")
+        If Not path Is Nothing Then
+            TextBox4.Text = path
+            xDoc = New XmlDocument
+            xDoc.Load(path)
+            ListBox1.Items.Clear()
+            COLORSCHEME()
+            PARSETEXT()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The reverse of COLORSCHEME: each row's text box becomes the inner text of the element that
+    ''' its label names, a row whose element the document lacks is left out, and the document is
+    ''' saved to the path in TextBox4.
+    ''' </summary>
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+        For i As Integer = 47 To 80
+            such = "//" + Controls("Label" & i).Text
+            SEARCH()
+            If Not xTmpNode Is Nothing Then
+                xTmpNode.InnerText = Controls("TextBox" & (i - 33)).Text
+            End If
+        Next
+        xDoc.Save(TextBox4.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Picks the color of a row: the swatch takes the picked red, green and blue with its own
+    ''' alpha, and the row's text box, TextBox(N + 11) for PictureBoxN, takes it as AARRGGBB after
+    ''' whatever stood before its last eight characters.
+    ''' </summary>
+    Private Sub Swatch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
+            PictureBox3.Click, PictureBox4.Click, PictureBox5.Click, PictureBox6.Click, _
+            PictureBox7.Click, PictureBox8.Click, PictureBox9.Click, PictureBox10.Click, _
+            PictureBox11.Click, PictureBox12.Click, PictureBox13.Click, PictureBox14.Click, _
+            PictureBox15.Click, PictureBox16.Click, PictureBox17.Click, PictureBox18.Click, _
+            PictureBox19.Click, PictureBox20.Click, PictureBox21.Click, PictureBox22.Click, _
+            PictureBox23.Click, PictureBox24.Click, PictureBox25.Click, PictureBox26.Click, _
+            PictureBox27.Click, PictureBox28.Click, PictureBox29.Click, PictureBox30.Click, _
+            PictureBox31.Click, PictureBox32.Click, PictureBox33.Click, PictureBox34.Click, _
+            PictureBox35.Click, PictureBox36.Click
+        Dim swatch As PictureBox = sender
+        Dim cdlg As New ColorDialog
+        cdlg.Color = swatch.BackColor
+        If cdlg.ShowDialog = Windows.Forms.DialogResult.OK Then
+            swatch.BackColor = Color.FromArgb(swatch.BackColor.A, cdlg.Color)
+            Dim box As TextBox = Controls("TextBox" & (CInt(Mid(swatch.Name, 11)) + 11))
+            box.Text = box.Text.Substring(0, Math.Max(0, box.Text.Length - 8)) + swatch.BackColor.ToArgb().ToString("X8")
+        End If
+    End Sub
+
     ''' <summary>
     ''' Fills each color row from the document. Each block pairs a label with a text box and a
     ''' swatch at fixed offsets: Label47 goes with TextBox14 and PictureBox3, and Label80 with

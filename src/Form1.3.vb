@@ -105,4 +105,47 @@ Partial Public Class Form1
 
     End Sub
 
+    ''' <summary>
+    ''' Shows an OpenFileDialog for one file; returns its path, or Nothing on cancel.
+    ''' </summary>
+    Private Function PickFile(ByVal filter As String, ByVal title As String) As String
+        Dim ofile As New OpenFileDialog
+        ofile.CheckFileExists = True
+        ofile.Filter = filter
+        ofile.Title = title
+        If ofile.ShowDialog = Windows.Forms.DialogResult.OK Then
+            Return ofile.FileName
+        End If
+        Return Nothing
+    End Function
+
+    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
+        Dim path As String = PickFile("TTF files (*.ttf)|*.ttf", "Select font")
+        If Not path Is Nothing Then
+            imgname = Microsoft.VisualBasic.Right(path, Len(path) - path.LastIndexOf("\") - 1)
+            TextBox6.Text = imgname
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The image pickers of Button11 to Button14: ButtonN previews in PictureBox(N + 27) and
+    ''' names the file in TextBox(N - 3), as Button15 and Button16 do.
+    ''' </summary>
+    Private Sub ImageButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click, Button12.Click, Button13.Click, Button14.Click
+        Dim n As Integer = Array.IndexOf(New Button() {Button11, Button12, Button13, Button14}, sender)
+        Dim path As String = PickFile("PNG files (*.png)|*.png|JPG files (*.jpg)|*.jpg", "Select image")
+        If Not path Is Nothing Then
+            Dim preview As PictureBox = New PictureBox() {PictureBox38, PictureBox39, PictureBox40, PictureBox41}(n)
+            preview.Image = Image.FromFile(path)
+            preview.SizeMode = PictureBoxSizeMode.StretchImage
+            imgname = Microsoft.VisualBasic.Right(path, Len(path) - path.LastIndexOf("\") - 1)
+            Dim box As TextBox = New TextBox() {TextBox8, TextBox9, TextBox10, TextBox11}(n)
+            box.Text = imgname
+        End If
+    End Sub
+
+    Private Sub MenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
+        Me.Close()
+    End Sub
+
 End Class
