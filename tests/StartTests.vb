@@ -18,7 +18,8 @@ Public Class StartTests
             Dim names As New List(Of String)
             For i As Integer = 0 To 33
                 Dim row As Control() = {Field(form, "Label" & (47 + i)), Field(form, "TextBox" & (14 + i)), Field(form, "PictureBox" & (3 + i))}
-                Assert.All(row, Sub(c) Assert.True(c.Parent Is form AndAlso c.Visible AndAlso c.Top = row(1).Top OrElse TypeOf c Is Label))
+                Assert.All(row, Sub(c) Assert.True(c.Parent Is form AndAlso c.Visible))
+                Assert.Equal(row(1).Top, row(2).Top)
                 names.Add(row(0).Text)
             Next
             Assert.Equal(34, names.Distinct().Count(Function(n) n <> ""))
