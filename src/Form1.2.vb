@@ -487,6 +487,12 @@ Partial Public Class Form1
         Dim texttop As String
 
         For Each mxNode In mxNodeList
+            ' Each element starts with empty values, so an attribute that it lacks gives "".
+            texttop = ""
+            textleft = ""
+            textalign = ""
+            textcolor = ""
+            textsource = ""
             xDoc.SelectNodes(such)
             node = mxNode.Name
 
@@ -528,9 +534,7 @@ Partial Public Class Form1
                 textsource = xAttr.Value
             End If
 
-            ' Chr(34) is the double quote around each attribute value. A String variable that is
-            ' still Nothing joins as an empty string with +, so an attribute never seen gives
-            ' Top="" rather than an error.
+            ' Chr(34) is the double quote around each attribute value.
             textstring = "<Text Top=" + Chr(34) + texttop + Chr(34) + " " + "Left=" + Chr(34) + textleft + Chr(34) + " " + "Align=" + Chr(34) + textalign + Chr(34) + " " + "Color=" + Chr(34) + textcolor + Chr(34) + " " + "Source=" + Chr(34) + textsource + Chr(34) + "></Text>"
             ListBox1.Items.Add(textstring)
 

@@ -34,8 +34,11 @@ Partial Public Class Form1
             imgname = ofile.FileName
 
             ' Image.FromFile keeps the file open while the image lives, and throws if the file
-            ' is not a readable image.
+            ' is not a readable image. The previous image is disposed once replaced, which
+            ' releases its file.
+            Dim old As Image = PictureBox42.Image
             PictureBox42.Image = Image.FromFile(imgname)
+            If Not old Is Nothing Then old.Dispose()
             PictureBox42.SizeMode = PictureBoxSizeMode.StretchImage
             vpIndex = Len(imgname)
             vpIndx = imgname.LastIndexOf("\")
@@ -67,7 +70,9 @@ Partial Public Class Form1
         If ofile.ShowDialog = Windows.Forms.DialogResult.OK Then
             imgname = ofile.FileName
 
+            Dim old As Image = PictureBox43.Image
             PictureBox43.Image = Image.FromFile(imgname)
+            If Not old Is Nothing Then old.Dispose()
             PictureBox43.SizeMode = PictureBoxSizeMode.StretchImage
             vpIndex = Len(imgname)
             vpIndx = imgname.LastIndexOf("\")
@@ -136,7 +141,9 @@ Partial Public Class Form1
         Dim path As String = PickFile("PNG files (*.png)|*.png|JPG files (*.jpg)|*.jpg", "Select image")
         If Not path Is Nothing Then
             Dim preview As PictureBox = New PictureBox() {PictureBox38, PictureBox39, PictureBox40, PictureBox41}(n)
+            Dim old As Image = preview.Image
             preview.Image = Image.FromFile(path)
+            If Not old Is Nothing Then old.Dispose()
             preview.SizeMode = PictureBoxSizeMode.StretchImage
             imgname = Microsoft.VisualBasic.Right(path, Len(path) - path.LastIndexOf("\") - 1)
             Dim box As TextBox = New TextBox() {TextBox8, TextBox9, TextBox10, TextBox11}(n)
