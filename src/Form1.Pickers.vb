@@ -15,13 +15,10 @@ Partial Public Class Form1
     Dim imgname As String
     Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
 
-        Dim vpIndex, vpIndx As Integer
-
         Dim ofile As New OpenFileDialog
         ofile.CheckFileExists = True
         ofile.DefaultExt = "png"
-        Dim dir As String = Nothing
-        ofile.InitialDirectory = dir
+        ofile.InitialDirectory = Nothing
         ofile.Multiselect = True
         ofile.Filter = "PNG files (*.png)|*.png|JPG files (*.jpg)|*.jpg"
         ofile.RestoreDirectory = False
@@ -40,13 +37,11 @@ Partial Public Class Form1
             PictureBox42.Image = Image.FromFile(imgname)
             If Not old Is Nothing Then old.Dispose()
             PictureBox42.SizeMode = PictureBoxSizeMode.StretchImage
-            vpIndex = Len(imgname)
-            vpIndx = imgname.LastIndexOf("\")
             ' Keeps only the text after the last backslash. For "C:\skins\a.png" the length is
             ' 14 and the last "\" is at index 8, so Right takes 14 - 8 - 1 = 5 characters,
             ' giving "a.png". With no backslash, LastIndexOf gives -1 and the whole string is
             ' kept.
-            imgname = Microsoft.VisualBasic.Right(imgname, vpIndex - vpIndx - 1)
+            imgname = Microsoft.VisualBasic.Right(imgname, Len(imgname) - imgname.LastIndexOf("\") - 1)
             TextBox12.Text = imgname
 
         End If
@@ -55,13 +50,10 @@ Partial Public Class Form1
 
     Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
 
-        Dim vpIndex, vpIndx As Integer
-
         Dim ofile As New OpenFileDialog
         ofile.CheckFileExists = True
         ofile.DefaultExt = "png"
-        Dim dir As String = Nothing
-        ofile.InitialDirectory = dir
+        ofile.InitialDirectory = Nothing
         ofile.Multiselect = True
         ofile.Filter = "PNG files (*.png)|*.png|JPG files (*.jpg)|*.jpg"
         ofile.RestoreDirectory = False
@@ -74,9 +66,7 @@ Partial Public Class Form1
             PictureBox43.Image = Image.FromFile(imgname)
             If Not old Is Nothing Then old.Dispose()
             PictureBox43.SizeMode = PictureBoxSizeMode.StretchImage
-            vpIndex = Len(imgname)
-            vpIndx = imgname.LastIndexOf("\")
-            imgname = Microsoft.VisualBasic.Right(imgname, vpIndex - vpIndx - 1)
+            imgname = Microsoft.VisualBasic.Right(imgname, Len(imgname) - imgname.LastIndexOf("\") - 1)
             TextBox13.Text = imgname
 
         End If
@@ -85,13 +75,10 @@ Partial Public Class Form1
 
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
 
-        Dim vpIndex, vpIndx As Integer
-
         Dim ofile As New OpenFileDialog
         ofile.CheckFileExists = True
         ofile.DefaultExt = "png"
-        Dim dir As String = Nothing
-        ofile.InitialDirectory = dir
+        ofile.InitialDirectory = Nothing
         ofile.Multiselect = True
         ofile.Filter = "WMV files (*.wmv)|*.wmv|XMV files (*.xmv)|*.xmv"
         ofile.RestoreDirectory = False
@@ -101,9 +88,7 @@ Partial Public Class Form1
         If ofile.ShowDialog = Windows.Forms.DialogResult.OK Then
             imgname = ofile.FileName
 
-            vpIndex = Len(imgname)
-            vpIndx = imgname.LastIndexOf("\")
-            imgname = Microsoft.VisualBasic.Right(imgname, vpIndex - vpIndx - 1)
+            imgname = Microsoft.VisualBasic.Right(imgname, Len(imgname) - imgname.LastIndexOf("\") - 1)
             TextBox7.Text = imgname
         End If
 
