@@ -5,13 +5,12 @@ Partial Public Class Form1
 
     ' Shared state of the skin.xml readers: such is the XPath that SEARCH looks up and Wert its
     ' result; the four components hold a hex pair, then its number from DecOut.
-    Dim such, Wert, nummer, colorcol, node, textstring As String
+    Dim such, Wert, nummer, colorcol As String
     Dim coloralpha, colorred, colorgreen, colorblue As Object
     Dim DecOut As Integer
     Dim xDoc As XmlDocument
     Dim mxNodeList As XmlNodeList
     Dim xTmpNode As XmlNode
-    Dim xAttr As XmlAttribute
 
     ''' <summary>
     ''' Sets Wert to the inner text of the first element that matches such, or to "" when none does.
@@ -494,49 +493,41 @@ Partial Public Class Form1
             textcolor = ""
             textsource = ""
             xDoc.SelectNodes(such)
-            node = mxNode.Name
 
-            ' GetNamedItem returns Nothing when the attribute is absent, so each read is guarded
-            ' before the cast to the attribute.
+            ' GetNamedItem returns Nothing when the attribute is absent, so each read is guarded.
             xTmpNode = mxNode.Attributes.GetNamedItem("Top")
             If Not xTmpNode Is Nothing Then
 
-                xAttr = xTmpNode
-                texttop = xAttr.Value
+                texttop = xTmpNode.Value
             End If
 
 
             xTmpNode = mxNode.Attributes.GetNamedItem("Left")
             If Not xTmpNode Is Nothing Then
 
-                xAttr = xTmpNode
-                textleft = xAttr.Value
+                textleft = xTmpNode.Value
             End If
 
             xTmpNode = mxNode.Attributes.GetNamedItem("Align")
             If Not xTmpNode Is Nothing Then
 
-                xAttr = xTmpNode
-                textalign = xAttr.Value
+                textalign = xTmpNode.Value
             End If
 
             xTmpNode = mxNode.Attributes.GetNamedItem("Color")
             If Not xTmpNode Is Nothing Then
 
-                xAttr = xTmpNode
-                textcolor = xAttr.Value
+                textcolor = xTmpNode.Value
             End If
 
             xTmpNode = mxNode.Attributes.GetNamedItem("Source")
             If Not xTmpNode Is Nothing Then
 
-                xAttr = xTmpNode
-                textsource = xAttr.Value
+                textsource = xTmpNode.Value
             End If
 
             ' Chr(34) is the double quote around each attribute value.
-            textstring = "<Text Top=" + Chr(34) + texttop + Chr(34) + " " + "Left=" + Chr(34) + textleft + Chr(34) + " " + "Align=" + Chr(34) + textalign + Chr(34) + " " + "Color=" + Chr(34) + textcolor + Chr(34) + " " + "Source=" + Chr(34) + textsource + Chr(34) + "></Text>"
-            ListBox1.Items.Add(textstring)
+            ListBox1.Items.Add("<Text Top=" + Chr(34) + texttop + Chr(34) + " " + "Left=" + Chr(34) + textleft + Chr(34) + " " + "Align=" + Chr(34) + textalign + Chr(34) + " " + "Color=" + Chr(34) + textcolor + Chr(34) + " " + "Source=" + Chr(34) + textsource + Chr(34) + "></Text>")
 
         Next
 
