@@ -526,8 +526,7 @@ Partial Public Class Form1
                 textsource = xTmpNode.Value
             End If
 
-            ' Chr(34) is the double quote around each attribute value.
-            ListBox1.Items.Add("<Text Top=" + Chr(34) + texttop + Chr(34) + " " + "Left=" + Chr(34) + textleft + Chr(34) + " " + "Align=" + Chr(34) + textalign + Chr(34) + " " + "Color=" + Chr(34) + textcolor + Chr(34) + " " + "Source=" + Chr(34) + textsource + Chr(34) + "></Text>")
+            ListBox1.Items.Add("<Text Top=" + ControlChars.Quote + texttop + ControlChars.Quote + " " + "Left=" + ControlChars.Quote + textleft + ControlChars.Quote + " " + "Align=" + ControlChars.Quote + textalign + ControlChars.Quote + " " + "Color=" + ControlChars.Quote + textcolor + ControlChars.Quote + " " + "Source=" + ControlChars.Quote + textsource + ControlChars.Quote + "></Text>")
 
         Next
 
