@@ -1,5 +1,4 @@
 Imports System
-Imports System.Drawing.Color
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
