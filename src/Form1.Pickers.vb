@@ -9,7 +9,7 @@ Partial Public Class Form1
     Friend WithEvents PictureBox43 As System.Windows.Forms.PictureBox
 
     ''' <summary>
-    ''' Shared by all three handlers; after each pick it holds the bare file name.
+    ''' Shared by the pickers; after each pick it holds the bare file name.
     ''' </summary>
     Dim imgname As String
     Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
